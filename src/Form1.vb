@@ -202,7 +202,7 @@ Public Class Form1
             ComPortDisp.Text = ComPortBox.Text & New String(rx)
             transmitt = 1
         Catch ex
-            MsgBox("Error" & ex.ToString)
+            Throw
         End Try
     End Sub
 

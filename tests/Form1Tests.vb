@@ -84,4 +84,29 @@ Public Class Form1Tests
             form.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AFailedOpenShowsOneErrorAndClaimsNoConnection()
+        Dim form = ShownForm("")
+        Dim boxes = 0
+        ' MsgBox waits for a person: this timer closes each box it opens.
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick,
+            Sub()
+                For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList()
+                    boxes += 1
+                    box.Close()
+                Next
+            End Sub
+        closer.Start()
+        Try
+            Assert.DoesNotContain("connected", Click(form, "Button_Connect"))
+            Assert.Equal(1, boxes)
+            Click(form, "Sine")
+            Assert.Equal(2, boxes)
+        Finally
+            closer.Stop()
+            form.Close()
+        End Try
+    End Sub
 End Class
