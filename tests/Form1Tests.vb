@@ -1,4 +1,3 @@
-Imports System.IO.Ports
 Imports Xunit
 
 ' Run under stubs/board, which answers as the board on /dev/ttyACM0.
@@ -26,7 +25,7 @@ Public Class Form1Tests
         Dim form = ShownForm("")
         Try
             Dim box = CType(Find(form, "ComPortBox"), ComboBox)
-            Dim names = SerialPort.GetPortNames()
+            Dim names = IO.Ports.SerialPort.GetPortNames()
             Assert.Equal(names, box.Items.Cast(Of String)())
             Assert.Contains(BoardPort, names)
             Assert.False(Find(form, "Button_Cancel").Enabled)
