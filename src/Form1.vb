@@ -162,8 +162,7 @@ Public Class Form1
     ''' Shows the board's reply in place of the previous text.
     ''' </summary>
     Private Sub Disp_reply()
-        ' ReadLine waits for a newline, and only WriteTimeout is set, so the board must end every
-        ' reply with a newline or this call keeps waiting.
+        ' ReadLine waits for a newline for up to ReadTimeout, then throws to the caller's Catch.
         rx = ComPort.ReadLine
         ComPortDisp.Text = ""
         For Each chars As Char In rx
@@ -191,6 +190,7 @@ Public Class Form1
                     .BaudRate = 9600
                     .StopBits = IO.Ports.StopBits.One
                     .WriteTimeout = 1000
+                    .ReadTimeout = 1000
                     .Handshake = IO.Ports.Handshake.None
                     .Encoding = System.Text.Encoding.Default
                     .DtrEnable = True

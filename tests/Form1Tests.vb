@@ -1,8 +1,9 @@
 Imports Xunit
 
-' Run under stubs/board, which answers as the board on /dev/ttyACM0.
+' Run under stubs/board, which answers as the board on /dev/ttyACM0 and not on /dev/ttyACM1.
 Public Class Form1Tests
     Const BoardPort As String = "/dev/ttyACM0"
+    Const SilentPort As String = "/dev/ttyACM1"
 
     Private Shared Function Find(form As Form1, name As String) As Control
         Return form.Controls.Find(name, True)(0)
@@ -85,7 +86,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub AFailedOpenShowsOneErrorAndClaimsNoConnection()
+    Public Sub AFailedOpenOrAMissingReplyShowsOneErrorAndClaimsNoConnection()
         Dim form = ShownForm("")
         Dim boxes = 0
         ' MsgBox waits for a person: this timer closes each box it opens.
@@ -103,6 +104,12 @@ Public Class Form1Tests
             Assert.Equal(1, boxes)
             Click(form, "Sine")
             Assert.Equal(2, boxes)
+            ' With no reply the read must give up: a click that waits for ever stops the run here.
+            Using watchdog As New Threading.Timer(Sub(state) Environment.FailFast("Sine waits for ever"), Nothing, 10000, -1)
+                Find(form, "ComPortBox").Text = SilentPort
+                Click(form, "Sine")
+            End Using
+            Assert.Equal(3, boxes)
         Finally
             closer.Stop()
             form.Close()
