@@ -178,32 +178,27 @@ Public Class Form1
     ''' and no handshake, which the board must match.
     ''' </summary>
     Sub OpenPort()
-        Dim ex As Exception
-        Try
-            ' Settings are applied only while closed; an open port keeps the ones it was opened
-            ' with.
-            If ComPort.IsOpen = False Then
-                With ComPort
-                    .PortName = ComPortBox.Text
-                    .Parity = IO.Ports.Parity.None
-                    .DataBits = 8
-                    .BaudRate = 9600
-                    .StopBits = IO.Ports.StopBits.One
-                    .WriteTimeout = 1000
-                    .ReadTimeout = 1000
-                    .Handshake = IO.Ports.Handshake.None
-                    .Encoding = System.Text.Encoding.Default
-                    .DtrEnable = True
-                    .RtsEnable = False
-                End With
-                ComPort.Open()
-            End If
-            ' Shows the port name followed by the last reply kept in rx.
-            ComPortDisp.Text = ComPortBox.Text & New String(rx)
-            transmitt = 1
-        Catch ex
-            Throw
-        End Try
+        ' Settings are applied only while closed; an open port keeps the ones it was opened
+        ' with.
+        If ComPort.IsOpen = False Then
+            With ComPort
+                .PortName = ComPortBox.Text
+                .Parity = IO.Ports.Parity.None
+                .DataBits = 8
+                .BaudRate = 9600
+                .StopBits = IO.Ports.StopBits.One
+                .WriteTimeout = 1000
+                .ReadTimeout = 1000
+                .Handshake = IO.Ports.Handshake.None
+                .Encoding = System.Text.Encoding.Default
+                .DtrEnable = True
+                .RtsEnable = False
+            End With
+            ComPort.Open()
+        End If
+        ' Shows the port name followed by the last reply kept in rx.
+        ComPortDisp.Text = ComPortBox.Text & New String(rx)
+        transmitt = 1
     End Sub
 
 End Class
